@@ -1,0 +1,2 @@
+Public Class FormatClass
+End Class
