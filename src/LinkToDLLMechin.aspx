@@ -9,6 +9,7 @@
             for (var i = 0; i < ids.length; i++)
                 document.getElementById(ids[i]).style.display = (i < 2) == useAPI ? "none" : "";
         }
+        window.onload = function () { showRows(document.getElementById("optUseAPI").checked); };
     </script>
 </head>
 <body>
