@@ -14,7 +14,7 @@ Namespace POSBackOfficeReport
         End Function
 
         Public Function GetLanguageText(ByVal dtLangData As DataTable, ByVal textID As Integer, ByVal columnName As String, ByVal defaultText As String) As String
-            If dtLangData IsNot Nothing AndAlso dtLangData.Columns.Contains(columnName) Then
+            If dtLangData.Columns.Contains(columnName) Then
                 For Each dr As DataRow In dtLangData.Rows
                     If dr("TextID") = textID AndAlso Not IsDBNull(dr(columnName)) AndAlso dr(columnName) <> "" Then Return dr(columnName)
                 Next
