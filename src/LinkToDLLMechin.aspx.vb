@@ -84,6 +84,8 @@ Partial Public Class LinkOtherSystem_LinkValueDesignSetting
                 End If
 
             Catch ex As Exception
+                dvErrorMsg.InnerHtml = ex.ToString()
+                cmdSubmit.Enabled = False
             End Try
         End If
     End Sub
@@ -102,6 +104,7 @@ Partial Public Class LinkOtherSystem_LinkValueDesignSetting
         End If
 
         Dim columnName As String = "lang" + Session("LangID").ToString()
+        strLangColumnName = columnName
 
         dtLangData = GetLanguageDataTable(rootPath, xmlFileName, CStr(formID), 1)
     End Sub

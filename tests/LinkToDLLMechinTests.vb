@@ -47,8 +47,8 @@ Public Class LinkToDLLMechinTests
         Sql("DELETE FROM ValueDesignConfig")
         Sql(StoredRow)
         Dim page As String = OpenPage()
-        Assert.Contains(">Use Value Design By<", page)
-        Assert.Contains("value=""Save""", Tag(page, "cmdSubmit"))
+        Assert.Contains(">ใช้ Value Design จาก<", page)
+        Assert.Contains("value=""บันทึก""", Tag(page, "cmdSubmit"))
         Assert.Contains("checked", Tag(page, "optUseDLL"))
         Assert.DoesNotContain("checked", Tag(page, "optUseAPI"))
         Assert.Contains("value=""127.0.0.1""", Tag(page, "txtHostIPAddress"))
@@ -69,6 +69,18 @@ Public Class LinkToDLLMechinTests
             Assert.Contains("display:none", Tag(page, "tr_HostIPAddress"))
             Assert.DoesNotContain("none", Tag(page, "tr_APIServiceURL"))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub ShowsALoadErrorAndBlocksTheSave()
+        Sql("RENAME TABLE ValueDesignConfig TO ValueDesignConfigHidden")
+        Try
+            Dim page As String = OpenPage()
+            Assert.Matches("id=""dvErrorMsg"">[^<]*ValueDesignConfig' doesn't exist", page)
+            Assert.Contains("disabled", Tag(page, "cmdSubmit"))
+        Finally
+            Sql("RENAME TABLE ValueDesignConfigHidden TO ValueDesignConfig")
+        End Try
     End Sub
 
     <Fact>
