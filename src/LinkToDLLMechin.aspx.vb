@@ -103,8 +103,7 @@ Partial Public Class LinkOtherSystem_LinkValueDesignSetting
             Session("LangID") = 1
         End If
 
-        Dim columnName As String = "lang" + Session("LangID").ToString()
-        strLangColumnName = columnName
+        strLangColumnName = "lang" + Session("LangID").ToString()
 
         dtLangData = GetLanguageDataTable(rootPath, xmlFileName, CStr(formID), 1)
     End Sub
