@@ -21,7 +21,7 @@ Partial Public Class LinkOtherSystem_LinkValueDesignSetting
             Try
                 objCnn = dbUtil.EstablishConnection
 
-                SetLangaugeDataTable()
+                SetLanguageDataTable()
 
                 If Not Page.IsPostBack Then
 
@@ -94,7 +94,7 @@ Partial Public Class LinkOtherSystem_LinkValueDesignSetting
         objCnn.Close()
     End Sub
 
-    Private Sub SetLangaugeDataTable()
+    Private Sub SetLanguageDataTable()
         Dim rootPath As String = Request.PhysicalApplicationPath
         Dim xmlFileName As String = "Language09.xml"
         Dim formID As Integer = 9008
